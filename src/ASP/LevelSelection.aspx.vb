@@ -13,6 +13,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class pharmacystore_levelselection_aspx
         Inherits Global.PharmacyStore_LevelSelection
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These are shared across all instances in the AppDomain. The first page constructed fills
