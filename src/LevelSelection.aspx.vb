@@ -173,6 +173,8 @@ Partial Class PharmacyStore_LevelSelection
 
                         details = dataView.ToTable(True, "mcc_alias", "CMC_DESC", "CM_CODE")
 
+                        formatRate(DBNull.Value)
+                        FormatQty(DBNull.Value)
                         rptSelectionProcessLevel.DataSource = details
                         rptSelectionProcessLevel.DataBind()
                         _genFun.RunScript(Me, "SetDatatableItems();", True)
@@ -521,6 +523,8 @@ Partial Class PharmacyStore_LevelSelection
                         Dim dataView As New DataView(dtCategory)
                         Dim dtDetail As DataTable
                         dtDetail = dataView.ToTable(True, "mcc_alias", "CMC_DESC", "CM_CODE")
+                        formatRate(DBNull.Value)
+                        FormatQty(DBNull.Value)
                         rptSelectionProcessLevel.DataSource = dtDetail
                         rptSelectionProcessLevel.DataBind()
 

@@ -11,13 +11,13 @@ Namespace Cylaza.Mediware.CAS.Core
         ''' <summary>
         ''' The quotation lines with everything the selection page shows of them. netfigure is the
         ''' net cost of one unit received: the rate less its discount, plus its tax, spread over
-        ''' the quantity and the free quantity.
+        ''' the quantity and the free quantity, to six decimals.
         ''' </summary>
         Private Const LinesQuery As String =
             "SELECT c.mcc_alias, g.cmc_desc, g.cm_code, i.itc_desc, l.quc_slno, l.itc_slno," &
             " q.su_code, s.suc_name, q.quc_mfcode, qm.mfc_desc, im.mfc_desc AS manufitems," &
             " l.qun_qty, l.qun_freeqty, l.qun_rate, t.txc_desc, l.qun_taxper, l.qun_disper," &
-            " l.qun_rate * (1 - l.qun_disper / 100) * (1 + l.qun_taxper / 100) * l.qun_qty / NULLIF(l.qun_qty + l.qun_freeqty, 0) AS netfigure" &
+            " ROUND(l.qun_rate * (1 - l.qun_disper / 100) * (1 + l.qun_taxper / 100) * l.qun_qty / NULLIF(l.qun_qty + l.qun_freeqty, 0), 6) AS netfigure" &
             " FROM quotation_line l" &
             " JOIN quotation q ON q.quc_slno = l.quc_slno" &
             " JOIN item i ON i.itc_slno = l.itc_slno" &
