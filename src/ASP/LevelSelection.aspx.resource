@@ -46,10 +46,11 @@
             }).get().join(',');
         }
 
+                                                                                                                                                                                                                                                                               
         // Reset of Level Four: clears its ticks and sets both its dates to today.
         function ResetLevelFour() {
             $('#divReorderUpdation input:checkbox').prop('checked', false);
-            $('#txtFrom').val('                                                                                                                                                                                                                                                                                ');
+            $('#txtFrom').val('');
             return false;
         }
 
