@@ -40,6 +40,7 @@ Public Class LevelSelectionTests
         For Each level As String In {"One", "Two", "Three"}
             Dim page As PageClient = PageClient.Open("L" & (Array.IndexOf({"One", "Two", "Three"}, level) + 1))
             Assert.Contains(">Selection Process - Level " & level & "<", page.Html)
+            Assert.True(page.IsWellFormed())
             Assert.Equal("G1", page.Field(page.Row("hdnGenericCode", "G1") & "hdnGenericCode"))
             Assert.Contains("title='AMOXICILLIN AND CLAVULANIC ACID COMBINATION'", page.Html)
             Assert.Contains("class=""chkboxClass""", page.Html)
@@ -54,6 +55,7 @@ Public Class LevelSelectionTests
     Public Sub OpenLevelFour()
         Dim page As PageClient = PageClient.Open("L4")
         Assert.Contains(">Selection Process - Level Four<", page.Html)
+        Assert.True(page.IsWellFormed())
         Assert.Contains("<tr data-gencode='G1'>", page.Html)
         Assert.Contains("<td title=' ' style=""width: 10%;"">" & vbCrLf & "                                            Amoxicillin", page.Html)
         Assert.Contains("<td title=' Amoxicillin And Clavulanic Acid Combination' style=""width: 10%;"">" & vbCrLf & "                                            Amoxicillin And Clavulanic ...", page.Html)
@@ -72,6 +74,7 @@ Public Class LevelSelectionTests
         Assert.Contains("Category:" & vbCrLf & "                                            ANTIB", page.Html)
         Assert.Contains("Generic:" & vbCrLf & "                                            AMOXICILLIN", page.Html)
         Assert.Contains("SetDatatableItems();", page.Html)
+        Assert.True(page.IsWellFormed())
         ' Line 1/101 from supplier S1: 10.26 units at 12.5, no tax, with the S badge shown.
         Dim start As Integer = page.Html.IndexOf("name=""" & page.Line(1, 101) & "hdnQucSlNo""")
         Dim line As String = page.Html.Substring(start, page.Html.IndexOf("</table>", start) - start)
@@ -154,6 +157,7 @@ Public Class LevelSelectionTests
         Dim page As PageClient = LevelFour({"G3", "G2"}, {"AB"})
         Assert.Equal({"3/301"}, page.Lines())
         Assert.Contains("Remarks:", page.Html)
+        Assert.True(page.IsWellFormed())
         Assert.Contains("<option value=""S"">Secondary</option>", page.Html)
     End Sub
 

@@ -132,6 +132,25 @@ Public Class PageClient
         Send(_url, String.Join("&", body))
     End Sub
 
+    ''' <summary>
+    ''' Whether every element of the page, outside its scripts, is closed in the order it was
+    ''' opened. (Mono's own script tags keep the page as a whole from parsing as XML.)
+    ''' </summary>
+    Public Function IsWellFormed() As Boolean
+        Dim open As New Stack(Of String)
+        Dim markup As String = Regex.Replace(Html, "<script.*?</script>|<!--.*?-->", "", RegexOptions.Singleline)
+        For Each tag As Match In Regex.Matches(markup, "<(/?)([a-zA-Z][a-zA-Z0-9]*)([^>]*)>")
+            Dim name As String = tag.Groups(2).Value.ToLowerInvariant()
+            If {"input", "link", "meta", "br"}.Contains(name) OrElse tag.Groups(3).Value.EndsWith("/") Then Continue For
+            If tag.Groups(1).Value = "" Then
+                open.Push(name)
+            ElseIf open.Count = 0 OrElse open.Pop() <> name Then
+                Return False
+            End If
+        Next
+        Return open.Count = 0
+    End Function
+
     ''' <summary>The messages the page asks the browser to show, as Kind: text.</summary>
     Public Function Messages() As String()
         Return Regex.Matches(Html, "ShowError\('(\w+)','([^']*)'\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value & ": " & m.Groups(2).Value).ToArray()
