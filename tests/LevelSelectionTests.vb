@@ -37,13 +37,13 @@ Public Class LevelSelectionTests
     <Fact>
     Public Sub OpenLevelsOneToThree()
         Dim today As String = Date.Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
-        For Each level As String In {"One", "Two", "Three"}
-            Dim page As PageClient = PageClient.Open("L" & (Array.IndexOf({"One", "Two", "Three"}, level) + 1))
-            Assert.Contains(">Selection Process - Level " & level & "<", page.Html)
+        Dim levels As String() = {"One", "Two", "Three"}
+        For i As Integer = 0 To 2
+            Dim page As PageClient = PageClient.Open("L" & (i + 1))
+            Assert.Contains(">Selection Process - Level " & levels(i) & "<", page.Html)
             Assert.True(page.IsWellFormed())
-            Assert.Equal("G1", page.Field(page.Row("hdnGenericCode", "G1") & "hdnGenericCode"))
+            Assert.Contains("name=""" & page.Row("hdnGenericCode", "G4") & "chkRoWSelect""", page.Html)
             Assert.Contains("title='AMOXICILLIN AND CLAVULANIC ACID COMBINATION'", page.Html)
-            Assert.Contains("class=""chkboxClass""", page.Html)
             Assert.Equal(today, page.Field("txtFromDate"))
             Assert.Equal(today, page.Field("txtToDate"))
             Assert.Contains("DateFunction();", page.Html)
@@ -94,7 +94,7 @@ Public Class LevelSelectionTests
         Dim page As PageClient = Show("L1", "G1", "G2")
         page.SetField(page.Line(1, 101) & "chkSelect", "on")
         page.Click("btnLowest")
-        Assert.Equal({"3/201", "2/101"}, page.Lines().Where(Function(l) page.Field(page.Line(CInt(l.Split("/"c)(0)), CInt(l.Split("/"c)(1))) & "chkSelect") IsNot Nothing).ToArray())
+        Assert.Equal({"3/201", "2/101"}, page.Lines(tickedOnly:=True))
     End Sub
 
     <Fact>

@@ -116,9 +116,9 @@ Public Class PageClient
         Return Row("hdnQucSlNo", qucSlNo.ToString(), "hdnItcSlNo", itcSlNo.ToString())
     End Function
 
-    ''' <summary>The lines shown, as "quotation/item".</summary>
-    Public Function Lines() As String()
-        Return _fields.Keys.Where(Function(n) n.EndsWith("$hdnQucSlNo")).Select(Function(n) _fields(n) & "/" & Field(n.Replace("$hdnQucSlNo", "$hdnItcSlNo"))).ToArray()
+    ''' <summary>The lines shown, or only the ticked ones, as "quotation/item".</summary>
+    Public Function Lines(Optional ByVal tickedOnly As Boolean = False) As String()
+        Return _fields.Keys.Where(Function(n) n.EndsWith("$hdnQucSlNo") AndAlso (Not tickedOnly OrElse _fields.ContainsKey(n.Replace("$hdnQucSlNo", "$chkSelect")))).Select(Function(n) _fields(n) & "/" & Field(n.Replace("$hdnQucSlNo", "$hdnItcSlNo"))).ToArray()
     End Function
 
     ''' <summary>Posts the form back with the button clicked.</summary>

@@ -1,4 +1,3 @@
-Imports System.Linq
 Imports System.Text.RegularExpressions
 Imports Cylaza.Mediware.CAS.Domain
 Imports Npgsql
