@@ -63,7 +63,7 @@ Public Class BrowserTests
 
     <Fact>
     Public Sub ScriptsWorkBeforeAndAfterPartialPostbacks()
-        PageClient.Execute("INSERT INTO selection_level SELECT quc_slno, itc_slno, level, 'Y', 'N', '', 'P', 'U1', now() FROM quotation_line, unnest(ARRAY['L1', 'L2', 'L3']) AS level WHERE quc_slno < 4")
+        PageClient.KeepThroughLevelThree("quc_slno < 4")
         Send("POST", "/session/" & _session & "/url", New Dictionary(Of String, Object) From {{"url", PageClient.Site & "/SignIn.aspx?UserCode=U1&StoreCounter=1&ReturnUrl=" & WebUtility.UrlEncode("/PharmacyStore/LevelSelection.aspx?lvl=L4")}})
         WaitFor("$.fn.dataTable.isDataTable('#tblGeneric1') && $.fn.dataTable.isDataTable('#tblCategory') && $('#txtFrom').hasClass('hasDatepicker')")
 

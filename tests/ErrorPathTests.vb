@@ -76,7 +76,7 @@ Public Class ErrorPathTests
 
     <Fact>
     Public Sub SaveAtLevelFourWantsAPrimaryAndRemarksTheDatabaseTakes()
-        PageClient.Execute("INSERT INTO selection_level SELECT quc_slno, itc_slno, level, 'Y', 'N', '', 'P', 'U1', now() FROM quotation_line, unnest(ARRAY['L1', 'L2', 'L3']) AS level WHERE itc_slno = 301")
+        PageClient.KeepThroughLevelThree("itc_slno = 301")
         Dim page As PageClient = Open("L4", "01/03/2026", "31/03/2026")
         page.SetField(page.Row("hdnCatCode", "AB") & "chkRoWSelect", "on")
         page.SetField("hdnCatcode", "'AB'")

@@ -38,6 +38,11 @@ Public Class PageClient
         End Using
     End Sub
 
+    ''' <summary>Marks the lines that meet the condition as kept at Levels One to Three.</summary>
+    Public Shared Sub KeepThroughLevelThree(ByVal condition As String)
+        Execute("INSERT INTO selection_level SELECT quc_slno, itc_slno, level, 'Y', 'N', '', 'P', 'U1', now() FROM quotation_line, unnest(ARRAY['L1', 'L2', 'L3']) AS level WHERE " & condition)
+    End Sub
+
     ''' <summary>Signs in and opens the page at the level.</summary>
     Public Shared Function Open(ByVal level As String) As PageClient
         Dim client As New PageClient
