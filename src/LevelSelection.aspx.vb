@@ -456,6 +456,7 @@ Partial Class PharmacyStore_LevelSelection
         Catch ex As Exception
             Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & " , " & "Exception: " & ex.Message & " " & "Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Error','There is an Error')", False)
         End Try
     End Sub
     Protected Sub btnselect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnselect.Click

@@ -1,8 +1,8 @@
 Imports System.IO
 
 ''' <summary>
-''' The error paths the page's jobs rest on: the messages of Show, OK and Save, Save's refusals,
-''' and an exception that is logged while the page still answers.
+''' The error paths the page's jobs rest on: the messages of Show, OK and Save, Save's refusals
+''' (also of a line it cannot read), and an exception that is logged while the page still answers.
 ''' </summary>
 Public Class ErrorPathTests
 
@@ -54,7 +54,7 @@ Public Class ErrorPathTests
     End Sub
 
     <Fact>
-    Public Sub SaveRefusesAGenericWithoutATickedLineOrALineNotFound()
+    Public Sub SaveRefusesAGenericWithoutATickedLineOrALineItCannotSave()
         Dim page As PageClient = Open("L1", "01/03/2026", "31/03/2026")
         page.SetField(page.Row("hdnGenericCode", "G1") & "chkRoWSelect", "on")
         page.SetField(page.Row("hdnGenericCode", "G2") & "chkRoWSelect", "on")
@@ -66,6 +66,9 @@ Public Class ErrorPathTests
 
         page.SetField(page.Line(2, 101) & "chkSelect", "on")
         page.SetField(page.Line(1, 101) & "hdnQucSlNo", "99")
+        page.Click("btSave")
+        Assert.Equal({"Error: There is an Error"}, page.Messages())
+        page.SetField(page.Line(2, 101) & "hdnQucSlNo", "x")
         page.Click("btSave")
         Assert.Equal({"Error: There is an Error"}, page.Messages())
         page = Open("L1", "01/03/2026", "31/03/2026")
