@@ -265,12 +265,12 @@ Partial Class PharmacyStore_LevelSelection
                     lpr = CDbl(hd.Value)
 
                     If j = 0 Then
-                        lowp = CDbl(lpr)
+                        lowp = lpr
 
                         flg = True
                     Else
                         If lpr < lowp Then
-                            lowp = CDbl(lpr)
+                            lowp = lpr
                             flg = True
                         Else
                             flg = False
@@ -404,7 +404,6 @@ Partial Class PharmacyStore_LevelSelection
                 Call validatetype()
                 If validatetype() Then
                     Dim message1
-                    message1 = New Object
                     message1 = New PharmacyStoreBLL().SaveSelectionProcessLevels(items, Session("UserCode"), hdnLevelType.Value.Trim)
                     If (TypeOf (message1) Is Boolean) Then
 
@@ -433,7 +432,6 @@ Partial Class PharmacyStore_LevelSelection
                 End If
             Else
                 Dim message1
-                message1 = New Object
                 message1 = New PharmacyStoreBLL().SaveSelectionProcessLevels(items, Session("UserCode"), hdnLevelType.Value.Trim)
                 If (TypeOf (message1) Is Boolean) Then
                     If message1 Then
