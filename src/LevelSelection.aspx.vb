@@ -349,10 +349,10 @@ Partial Class PharmacyStore_LevelSelection
 
                     For j As Integer = 0 To rpt.Items.Count - 1
                         Dim line As New SelectionProcessLevelsDTO
-                        Dim hdnItemQtUcSlNo As HtmlInputHidden
+                        Dim hdnItemQucSlNo As HtmlInputHidden
                         Dim hdnItemItcSlNo As HtmlInputHidden
-                        hdnItemQtUcSlNo = rpt.Items(j).FindControl("hdnQucSlNo")
-                        line.QucSlNo = hdnItemQtUcSlNo.Value
+                        hdnItemQucSlNo = rpt.Items(j).FindControl("hdnQucSlNo")
+                        line.QucSlNo = hdnItemQucSlNo.Value
 
                         hdnItemItcSlNo = rpt.Items(j).FindControl("hdnItcSlNo")
                         line.ItcSlNo = hdnItemItcSlNo.Value
