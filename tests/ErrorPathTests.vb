@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The error paths the page's jobs rest on: the messages of Show, OK and Save, Save's refusals
+''' The page's error paths: the messages of Show, OK and Save, Save's refusals
 ''' (also of a line it cannot read), and an exception that is logged while the page still answers.
 ''' </summary>
 Public Class ErrorPathTests

@@ -1,7 +1,7 @@
 Imports System.Globalization
 
 ''' <summary>
-''' One test for each job of the page (../shared/JOBS.md), through the page in its host.
+''' One test for each thing the page does, through the page in its host.
 ''' </summary>
 Public Class LevelSelectionTests
 
