@@ -1652,9 +1652,9 @@ Namespace ASP
             ' is also what CultureInfo.CurrentCulture returns during data binding and what
             ' FormatNumber uses for separators.
             Me.InitializeCulture()
-            ' Event validation is off. Under Mono an input that
-            ' was not rendered, such as txtRemarks below Level Four, still reads the postback and
-            ' fails validation, which the .NET Framework skips.
+            ' Event validation is off. Under Mono an input that was not rendered, such as
+            ' txtRemarks below Level Four, still reads the postback and fails validation, which the
+            ' .NET Framework skips.
             __ctrl.EnableEventValidation = False
             Dim head As HtmlHead
             Dim form As HtmlForm
